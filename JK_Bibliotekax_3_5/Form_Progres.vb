@@ -1,0 +1,3 @@
+Public Class Form_Progres
+
+End Class
