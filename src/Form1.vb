@@ -286,9 +286,9 @@ Public Class Form1
                 For Each dtrow As DataRow In DataTable_Stany.Rows
                     Application.DoEvents()
                     ' cnt counts table rows already handled, and the check runs before the
-                    ' increment. For "stock dd.xls" one row can write many UPDATE lines, so the
-                    ' limit is on rows, not statements.
-                    If demo = True And cnt > 10 Then
+                    ' increment, so DEMO stops after 10 rows. For "stock dd.xls" one row can write
+                    ' many UPDATE lines, so the limit is on rows, not statements.
+                    If demo = True And cnt >= 10 Then
                         JK_Progres_Ukryj(JK_Progres)
                         Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "DEMO", "Wersja DEMO pozwala na przygotowanie pliku z 10 pozycjami.", "", "ICO_OK", "", "")
                         Exit For
@@ -338,10 +338,10 @@ Public Class Form1
                                 Dim spr_F3 As String = dtrow("F3").ToString.Trim
                                 ' A row whose F3 is "Item number" is a header. Its cell values are
                                 ' stored by column ordinal and used as the second part of each
-                                ' product code. Later header rows are appended after the first, so
-                                ' lookups by ordinal only reach the first header's values.
+                                ' product code. Each header row replaces the values of the one
+                                ' before it.
                                 If spr_F3 = "Item number" Then
-
+                                    rekordy_Name_Production.Clear()
                                     For Each col As Data.DataColumn In DataTable_Stany.Columns
                                         rekordy_Name_Production.Add(dtrow(col.ColumnName).ToString)
                                     Next
