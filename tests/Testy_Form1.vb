@@ -1,4 +1,3 @@
-Imports System.IO
 Imports JK_Bibliotekax_3_5
 Imports Microsoft.Win32
 
