@@ -2,6 +2,9 @@ Imports System.IO
 Imports JK_Bibliotekax_3_5
 
 Public Class Form1
+    ' Set when a read ends with its red message, so that saving stays off.
+    Private blad_Odczytu As Boolean
+
     Sub New()
 
         ' This call is required by the designer.
@@ -41,6 +44,7 @@ Public Class Form1
 
     Private Sub Wczytaj_XLS()
         Button_Zapisz.Enabled = False
+        blad_Odczytu = False
         Dim openFileDialog1 As New OpenFileDialog()
         Dim spr_Nazwa = ""
         Select Case ComboBox1.Text
@@ -137,7 +141,7 @@ Public Class Form1
                                 dr(0) = pola(0)
 
                                 ' "+" and "?" give status 1 and availability 3, while "-" gives 1
-                                ' and 6. Any other flag leaves Stan and Dost empty.
+                                ' and 6. A row with any other flag is not added.
                                 Select Case pola(2)
                                     Case Is = "+"
                                         dr(1) = 1
@@ -148,11 +152,14 @@ Public Class Form1
                                     Case Is = "?"
                                         dr(1) = 1
                                         dr(2) = 3
+                                    Case Else
+                                        Continue Do
                                 End Select
                                 DataTable_Stany.Rows.Add(dr)
                             Loop
                             Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & openFileDialog1.FileName & "||został poprawnie wczytany.", "", "ICO_OK", "", "")
                         Catch ex As Exception
+                            blad_Odczytu = True
                             Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "", "Plik " & openFileDialog1.FileName & "||NIE został poprawnie wczytany.", "", "ICO_OK", "", "")
                         End Try
                         myReader.Close()
@@ -199,12 +206,15 @@ Public Class Form1
                             Loop
                             Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & openFileDialog1.FileName & "||został poprawnie wczytany.", "", "ICO_OK", "", "")
                         Catch ex As Exception
+                            blad_Odczytu = True
                             Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "", "Plik " & openFileDialog1.FileName & "||NIE został poprawnie wczytany.", "", "ICO_OK", "", "")
                         End Try
                         myReader.Close()
                 End Select
-                Label2.Text = openFileDialog1.FileName
-                Button_Zapisz.Enabled = True
+                If Not blad_Odczytu Then
+                    Label2.Text = openFileDialog1.FileName
+                    Button_Zapisz.Enabled = True
+                End If
             Catch ex As Exception
                 JK_Progres_Ukryj(JK_Progres)
                 Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "")
@@ -220,24 +230,26 @@ Public Class Form1
             ' number", "Dostępny" and "Ean".
             DataTable_Stany = New DataTable
 
-            Dim myConn As New OleDb.OleDbConnection _
-                           (connectionString)
+            Using myConn As New OleDb.OleDbConnection _
+                               (connectionString)
 
-            myConn.Open()
+                myConn.Open()
 
-            Dim myCmd As New OleDb.OleDbCommand(strSQL, myConn)
-            Dim myAdapter As New OleDb.OleDbDataAdapter(myCmd)
+                Dim myCmd As New OleDb.OleDbCommand(strSQL, myConn)
+                Dim myAdapter As New OleDb.OleDbDataAdapter(myCmd)
 
-            myAdapter.Fill(DataTable_Stany)
+                myAdapter.Fill(DataTable_Stany)
 
-            myAdapter.Dispose()
-            myCmd.Dispose()
-            myConn.Close()
-            myConn.Dispose()
+                myAdapter.Dispose()
+                myCmd.Dispose()
+                myConn.Close()
+                myConn.Dispose()
+            End Using
             Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & filename & "||został poprawnie wczytany.", "", "ICO_OK", "", "")
         Catch ex As Exception
-            ' Errors are shown here and not rethrown. The caller then sets Label2 and enables
-            ' saving as it would after a successful read.
+            ' Errors are shown here and not rethrown. blad_Odczytu keeps the caller from setting
+            ' Label2 and enabling saving.
+            blad_Odczytu = True
             Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "", "Plik " & filename & "||NIE został poprawnie wczytany.||" & ex.Message, "", "ICO_OK", "", "")
         End Try
     End Sub
@@ -367,7 +379,7 @@ Public Class Form1
                                                                      "-1 end FROM CDN.TwrESklep INNER JOIN CDN.Towary ON CDN.TwrESklep.Twes_TwrId = CDN.Towary.Twr_TwrId WHERE (CDN.Towary.Twr_ProducentKod = '" & _
                                                                      Sql_Tekst(spr_F3) & _
                                                                      " " & Sql_Tekst(rekordy_Name_Production(col.Ordinal)) & "')")
-                                                ElseIf dtrow(col).ToString = 1 Then
+                                                ElseIf IsNumeric(dtrow(col).ToString) AndAlso dtrow(col).ToString = 1 Then
                                                     writer.WriteLine("UPDATE CDN.TwrESklep SET Twes_ESklepStatus = " & _
                                                                      spr_Dostępny & _
                                                                      " 1 end , Twes_ESklepDostepnosc = " & spr_Niedostępny & _
@@ -426,6 +438,7 @@ Public Class Form1
                 JK_Progres_Ukryj(JK_Progres)
                 Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & saveFileDialog_Xls.FileName & "||został zapisany poprawnie.", "", "ICO_OK", "", "")
             Catch ex As Exception
+                writer.Close()
                 JK_Progres_Ukryj(JK_Progres)
                 Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "")
                 JK_Progres_Ukryj(JK_Progres)

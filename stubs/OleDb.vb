@@ -8,6 +8,7 @@ Imports ExcelDataReader
 Namespace OleDb
 
     Public Class OleDbConnection
+        Implements IDisposable
         Friend ReadOnly Zrodlo As String
         Friend ReadOnly Naglowki As Boolean
         Friend ReadOnly Tekst As Boolean
@@ -30,7 +31,7 @@ Namespace OleDb
             If Strumien IsNot Nothing Then Strumien.Dispose()
         End Sub
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
             Close()
         End Sub
     End Class

@@ -30,7 +30,7 @@ Public Class Testy_Zapis
     End Sub
 
     ' Each format's branch; agnella's EAN trimmed and upper-cased, a quote doubled; stock dd's
-    ' second "Item number" header gives its own sizes.
+    ' second "Item number" header gives its own sizes; Katalog's unknown flag writes no line.
     <Theory>
     <InlineData("stan_magazynowy_agnella.xlsx", "stan_magazynowy_agnella.xlsx", "1 3 590A|1 6 O''5")>
     <InlineData("stock dd.xls", "stock dd.xls", "2 -1 1001 S|1 6 1001 M|2 -1 1002 S|1 0 1002 M|1 6 2001 L")>
