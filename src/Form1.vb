@@ -243,7 +243,6 @@ Public Class Form1
                 myAdapter.Dispose()
                 myCmd.Dispose()
                 myConn.Close()
-                myConn.Dispose()
             End Using
             Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & filename & "||został poprawnie wczytany.", "", "ICO_OK", "", "")
         Catch ex As Exception
@@ -441,7 +440,6 @@ Public Class Form1
                 writer.Close()
                 JK_Progres_Ukryj(JK_Progres)
                 Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "")
-                JK_Progres_Ukryj(JK_Progres)
             End Try
         End If
     End Sub
