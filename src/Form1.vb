@@ -275,21 +275,21 @@ Public Class Form1
     Private Sub Button_Zapisz_Click(sender As System.Object, e As System.EventArgs) Handles Button_Zapisz.Click
         ' Saving is off after a save attempt. Only a new read turns it back on.
         Button_Zapisz.Enabled = False
-        Dim saveFileDialog_Xls As New SaveFileDialog
-        saveFileDialog_Xls.Filter = "Plik wynikowy|*.sql"
+        Dim saveFileDialog_Sql As New SaveFileDialog
+        saveFileDialog_Sql.Filter = "Plik wynikowy|*.sql"
 
-        saveFileDialog_Xls.FileName = "*.sql"
+        saveFileDialog_Sql.FileName = "*.sql"
 
-        saveFileDialog_Xls.ShowDialog()
+        saveFileDialog_Sql.ShowDialog()
 
         Refresh()
         Dim rekordy_Name_Production As New ArrayList
 
         ' A FileName still equal to the pattern means the save dialog was cancelled.
-        If saveFileDialog_Xls.FileName <> "*.sql" Then
+        If saveFileDialog_Sql.FileName <> "*.sql" Then
             JK_Progres_Pokaz_Center_Form(Me, JK_Progres)
 
-            Dim writer As New System.IO.StreamWriter(saveFileDialog_Xls.FileName)
+            Dim writer As New System.IO.StreamWriter(saveFileDialog_Sql.FileName)
 
             Try
                 ' Write the string.
@@ -432,10 +432,10 @@ Public Class Form1
                 Next
 
                 writer.Close()
-                Label3.Text = saveFileDialog_Xls.FileName
+                Label3.Text = saveFileDialog_Sql.FileName
                 Button_Zapisz.Enabled = False
                 JK_Progres_Ukryj(JK_Progres)
-                Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & saveFileDialog_Xls.FileName & "||został zapisany poprawnie.", "", "ICO_OK", "", "")
+                Form_Komunikat_Module.Komunikat("Zielone", "ICO_Uwaga", "", "Plik " & saveFileDialog_Sql.FileName & "||został zapisany poprawnie.", "", "ICO_OK", "", "")
             Catch ex As Exception
                 writer.Close()
                 JK_Progres_Ukryj(JK_Progres)
