@@ -283,7 +283,7 @@ Public Class Form1
         saveFileDialog_Sql.ShowDialog()
 
         Refresh()
-        Dim rekordy_Name_Production As New ArrayList
+        Dim rekordy_Naglowka As New ArrayList
 
         ' A FileName still equal to the pattern means the save dialog was cancelled.
         If saveFileDialog_Sql.FileName <> "*.sql" Then
@@ -352,9 +352,9 @@ Public Class Form1
                                 ' product code. Each header row replaces the values of the one
                                 ' before it.
                                 If spr_F3 = "Item number" Then
-                                    rekordy_Name_Production.Clear()
+                                    rekordy_Naglowka.Clear()
                                     For Each col As Data.DataColumn In DataTable_Stany.Columns
-                                        rekordy_Name_Production.Add(dtrow(col.ColumnName).ToString)
+                                        rekordy_Naglowka.Add(dtrow(col.ColumnName).ToString)
                                     Next
                                 Else
                                     For Each col As Data.DataColumn In DataTable_Stany.Columns
@@ -366,7 +366,7 @@ Public Class Form1
                                             ' the column is skipped. The same happens to data rows
                                             ' before any header row, since the list is still
                                             ' empty.
-                                            If Mid(col.ColumnName, 2) > 3 And rekordy_Name_Production(col.Ordinal).ToString.Trim <> "" Then
+                                            If Mid(col.ColumnName, 2) > 3 And rekordy_Naglowka(col.Ordinal).ToString.Trim <> "" Then
                                                 ' The code is F3 + " " + header value, e.g. "1234"
                                                 ' and "XL" give "1234 XL". Blank or "0" gives status
                                                 ' 2 and availability -1, "1" gives 1 and 6, and
@@ -377,21 +377,21 @@ Public Class Form1
                                                                      " 2 end , Twes_ESklepDostepnosc = " & spr_Niedostępny & _
                                                                      "-1 end FROM CDN.TwrESklep INNER JOIN CDN.Towary ON CDN.TwrESklep.Twes_TwrId = CDN.Towary.Twr_TwrId WHERE (CDN.Towary.Twr_ProducentKod = '" & _
                                                                      Sql_Tekst(spr_F3) & _
-                                                                     " " & Sql_Tekst(rekordy_Name_Production(col.Ordinal)) & "')")
+                                                                     " " & Sql_Tekst(rekordy_Naglowka(col.Ordinal)) & "')")
                                                 ElseIf IsNumeric(dtrow(col).ToString) AndAlso dtrow(col).ToString = 1 Then
                                                     writer.WriteLine("UPDATE CDN.TwrESklep SET Twes_ESklepStatus = " & _
                                                                      spr_Dostępny & _
                                                                      " 1 end , Twes_ESklepDostepnosc = " & spr_Niedostępny & _
                                                                      " 6 end FROM CDN.TwrESklep INNER JOIN CDN.Towary ON CDN.TwrESklep.Twes_TwrId = CDN.Towary.Twr_TwrId WHERE (CDN.Towary.Twr_ProducentKod = '" & _
                                                                      Sql_Tekst(spr_F3) & _
-                                                                     " " & Sql_Tekst(rekordy_Name_Production(col.Ordinal)) & "')")
+                                                                     " " & Sql_Tekst(rekordy_Naglowka(col.Ordinal)) & "')")
                                                 Else
                                                     writer.WriteLine("UPDATE CDN.TwrESklep SET Twes_ESklepStatus = " & _
                                                                      spr_Dostępny & _
                                                                      " 1 end , Twes_ESklepDostepnosc = " & spr_Niedostępny & _
                                                                      " 0 end FROM CDN.TwrESklep INNER JOIN CDN.Towary ON CDN.TwrESklep.Twes_TwrId = CDN.Towary.Twr_TwrId WHERE (CDN.Towary.Twr_ProducentKod = '" & _
                                                                      Sql_Tekst(spr_F3) & _
-                                                                     " " & Sql_Tekst(rekordy_Name_Production(col.Ordinal)) & "')")
+                                                                     " " & Sql_Tekst(rekordy_Naglowka(col.Ordinal)) & "')")
                                                 End If
 
 
